@@ -75,7 +75,9 @@ Public Class Form1
         Cnt = Cnt + 1
 
         If CheckBox1.Checked Then
-            g.DrawString("+", New Font("Arial", 10), New SolidBrush(Color.DarkBlue), CDbl(lbl_x1.Text) - 5, CDbl(lbl_y1.Text) - 7.5)
+            Using f As New Font("Arial", 10)
+                g.DrawString("+", f, Brushes.DarkBlue, CDbl(lbl_x1.Text) - 5, CDbl(lbl_y1.Text) - 7.5)
+            End Using
             ' A line needs two points. Cnt returns to 0 on right click and reset.
             If Cnt > 1 Then
                 g.DrawLine(Pens.NavajoWhite, x1, y1, x2, y2)
@@ -144,8 +146,8 @@ Public Class Form1
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
         ' The factor is the reference length over the last pixel distance. Example: 100 / 250 =
-        ' 0.4. c is 0 until a first distance is computed, which makes the quotient infinite.
-        Ufak.Text = CDbl(txtMess.Text) / c
+        ' 0.4. Without a distance (c is 0) or a number in the reference, the factor stays.
+        If IsNumeric(txtMess.Text) AndAlso c <> 0 Then Ufak.Text = CDbl(txtMess.Text) / c
 
         MsgBox("Umrechnung " + Ufak.Text + " wird verwendet")
         ' Hovering cmdOK stopped Timer1. Timer2 restarts it once, 500 ms later.
@@ -192,7 +194,7 @@ Public Class Form1
     Sub x(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtMess.KeyDown
 
         If e.KeyCode = Keys.Enter Then
-            Ufak.Text = CDbl(txtMess.Text) / c
+            If IsNumeric(txtMess.Text) AndAlso c <> 0 Then Ufak.Text = CDbl(txtMess.Text) / c
             Timer2.Enabled = 1
             MsgBox("Umrechnung " + Ufak.Text + " wird verwendet")
         End If

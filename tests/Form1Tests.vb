@@ -123,6 +123,10 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub Calibrate_OkAndEnterSetFactorAndResume()
+        ' Before any distance is measured, the factor stays as it is.
+        Rest(Ctl("cmdOK"))
+        Assert.Equal("Umrechnung 1 wird verwendet", MsgBoxText(Sub() Xdo("click 1")))
+        Pump(600)
         Measure()
         Rest(Ctl("cmdOK"))
         Assert.Equal("stopped", Status(0).Text)
@@ -137,6 +141,9 @@ Public Class Form1Tests
         Xdo("click 1 key End BackSpace BackSpace BackSpace type 50")
         Assert.Equal("Umrechnung 0.1 wird verwendet", MsgBoxText(Sub() Xdo("key Return")))
         Assert.Equal("0.1", Ctl("Ufak").Text)
+        ' So it does when the reference is empty.
+        Xdo("click 1 key End BackSpace BackSpace")
+        Assert.Equal("Umrechnung 0.1 wird verwendet", MsgBoxText(Sub() Xdo("key Return")))
     End Sub
 
     <Fact>
