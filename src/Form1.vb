@@ -15,7 +15,7 @@ Public Class Form1
     Dim x2 As Integer
     Dim y1 As Integer
     Dim y2 As Integer
-    Dim Flag As Boolean
+    Dim LeftButtonDown As Boolean
     Dim Cnt As Integer
 
 
@@ -23,14 +23,14 @@ Public Class Form1
 
 
         If ChkMessAktiv.Checked Then
-            ' Flag stays True until the button is released, so a held button records only one
-            ' point.
-            If Flag = False Then
+            ' LeftButtonDown stays True until the button is released, so a held button records only
+            ' one point.
+            If LeftButtonDown = False Then
                 ' GetAsyncKeyState is nonzero while the button is held, and also when it was
                 ' pressed since the last call, so a click that falls between two ticks still
                 ' counts.
                 If GetAsyncKeyState(VK_LBUTTON) Then
-                    Flag = True
+                    LeftButtonDown = True
                     ToolStripStatusLabel2.Text = "down"
                     ' The previous point moves to slot 2 before the cursor is read. CalcDist then
                     ' measures the last two clicks.
@@ -57,7 +57,7 @@ Public Class Form1
             End If
 
             If GetAsyncKeyState(VK_LBUTTON) = 0 Then
-                Flag = False
+                LeftButtonDown = False
                 ToolStripStatusLabel2.Text = "up"
             End If
             ToolStripStatusLabel1.Text = "messen"
@@ -99,7 +99,7 @@ Public Class Form1
         ' This call discards its result to clear the "pressed since last call" state, so a click
         ' made before start is not taken as the first point.
         GetAsyncKeyState(VK_LBUTTON)
-        Flag = False
+        LeftButtonDown = False
 
     End Sub
 
@@ -160,7 +160,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Formatting(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtMess.KeyPress
+    Private Sub txtMess_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtMess.KeyPress
         Select Case Asc(e.KeyChar)
             ' 44 is the comma. Digits and backspace also pass, and everything else is dropped.
             Case 48 To 57, Keys.Back, 44 : Return
@@ -191,7 +191,7 @@ Public Class Form1
     End Sub
 
 
-    Sub x(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtMess.KeyDown
+    Sub txtMess_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtMess.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             If IsNumeric(txtMess.Text) AndAlso c <> 0 Then Ufak.Text = CDbl(txtMess.Text) / c
