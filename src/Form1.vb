@@ -105,17 +105,16 @@ Public Class Form1
 
     Private Sub CalcDist()
 
-        x1 = CInt(CDbl(lbl_x1.Text))
-        x2 = CInt(CDbl(lbl_x2.Text))
-        y1 = CInt(CDbl(lbl_y1.Text))
-        y2 = CInt(CDbl(lbl_y2.Text))
+        x1 = CInt(lbl_x1.Text)
+        x2 = CInt(lbl_x2.Text)
+        y1 = CInt(lbl_y1.Text)
+        y2 = CInt(lbl_y2.Text)
         ' Example: (0,0) and (3,4) give b = 3, a = 4, c = 5. With Ufak = 2, the display shows
         ' 10.00. c stays in pixels.
         b = Math.Abs(x1 - x2)
         a = Math.Abs(y1 - y2)
         c = Math.Sqrt(Math.Pow(a, 2) + Math.Pow(b, 2))
-        Dim erg As Double = CDbl(c * CDbl(Ufak.Text))
-        lbl_Dist.Text = Format(erg, "0.00")
+        lbl_Dist.Text = Format(c * CDbl(Ufak.Text), "0.00")
 
     End Sub
 
@@ -206,9 +205,8 @@ Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim proc As New Process
-        Dim url As String = "calc.exe"
 
-        proc.StartInfo.FileName = url
+        proc.StartInfo.FileName = "calc.exe"
         proc.Start()
     End Sub
 End Class
