@@ -162,7 +162,7 @@ Public Class Form1
     Private Sub txtMess_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtMess.KeyPress
         Select Case Asc(e.KeyChar)
             ' 44 is the comma. Digits and backspace also pass, and everything else is dropped.
-            Case 48 To 57, Keys.Back, 44 : Return
+            Case Keys.D0 To Keys.D9, Keys.Back, 44 : Return
             Case Else : e.Handled = True
         End Select
     End Sub
